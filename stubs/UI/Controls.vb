@@ -79,6 +79,9 @@ Namespace UI.Windows.Forms
 
         Private Sub ShowField()
             _Showing = True
+            ' A blank custom format leaves the picker empty while there is no row to show.
+            Format = If(_BusinessObject.CurrentRow Is Nothing, DateTimePickerFormat.Custom, DateTimePickerFormat.Long)
+            CustomFormat = " "
             If _BusinessObject.CurrentRow IsNot Nothing Then
                 Dim value As Date = CDate(TypeDescriptor.GetProperties(_BusinessObject)(BindingField).GetValue(_BusinessObject))
                 Me.Value = If(value < MinDate, MinDate, value)
