@@ -459,7 +459,7 @@ Namespace Business
 #End Region
 
 #Region "Data binding: the fields are described through PropertyDescriptors"
-        Public Function GetProperties() As PropertyDescriptorCollection Implements ICustomTypeDescriptor.GetProperties
+        Private Function GetProperties() As PropertyDescriptorCollection Implements ICustomTypeDescriptor.GetProperties
             Return New PropertyDescriptorCollection(New List(Of PropertyDescriptor)(PropertyDescriptors.Values).ToArray())
         End Function
 
