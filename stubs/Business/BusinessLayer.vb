@@ -128,12 +128,6 @@ Namespace Business
             End Get
         End Property
 
-        Public ReadOnly Property CurrentRowIndex() As Integer
-            Get
-                Return _Index
-            End Get
-        End Property
-
         Public ReadOnly Property EditingState() As BusinessEditingState
             Get
                 Return _EditingState
@@ -167,7 +161,7 @@ Namespace Business
         ''' </summary>
         Private Function ParentFilter() As String
             If _ParentBusinessObject Is Nothing OrElse _ParentBusinessObject.ChildAutoFilterOption <> AutoChildFilterOptions.SingleParent Then Return ""
-            If _ParentBusinessObject.Count = 0 Then Return "false"
+            If _ParentBusinessObject.CurrentRow Is Nothing Then Return "false"
             Dim parts As New List(Of String)
             For i As Integer = 0 To ParentRelationship.ForeignKeyField.Length - 1
                 Dim key As String = Convert.ToString(_ParentBusinessObject.CurrentRow(ParentRelationship.ParentPrimaryKeyField(i)), CultureInfo.InvariantCulture)
