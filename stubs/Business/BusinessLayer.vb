@@ -20,8 +20,6 @@ Namespace Business
         Private _ParentBusinessObject As BusinessLayer
         Private _ParentContainer As ContainerControl
         Private ReadOnly _Children As New List(Of BusinessLayer)
-        Private _RequiredFields As New RequiredFieldsCollection()
-        Private _ParentRelationship As IBusinessParentRelationship
 
         Public Event Navigated(ByVal e As NavigatedEventArgs)
         Public Event CheckRulesOnCurrentRow(ByVal e As CheckRulesEventArgs)
@@ -55,23 +53,8 @@ Namespace Business
         Protected MustOverride ReadOnly Property AreCustomDescriptorsEvaluated() As Boolean
         Protected MustOverride ReadOnly Property PropertyDescriptors() As PropertyDescriptorDictionary
 
-        Public Overridable Property RequiredFields() As RequiredFieldsCollection
-            Get
-                Return _RequiredFields
-            End Get
-            Set(ByVal value As RequiredFieldsCollection)
-                _RequiredFields = value
-            End Set
-        End Property
-
+        Public Overridable Property RequiredFields() As New RequiredFieldsCollection()
         Public Overridable Property ParentRelationship() As IBusinessParentRelationship
-            Get
-                Return _ParentRelationship
-            End Get
-            Set(ByVal value As IBusinessParentRelationship)
-                _ParentRelationship = value
-            End Set
-        End Property
 #End Region
 
 #Region "Form settings"
@@ -254,7 +237,7 @@ Namespace Business
                 row(key) = _NextTemporaryKey
                 _NextTemporaryKey -= 1
             Next
-            If _ParentBusinessObject IsNot Nothing AndAlso _ParentBusinessObject.Count > 0 Then
+            If _ParentBusinessObject IsNot Nothing AndAlso _ParentBusinessObject.CurrentRow IsNot Nothing Then
                 For i As Integer = 0 To ParentRelationship.ForeignKeyField.Length - 1
                     row(ParentRelationship.ForeignKeyField(i)) = _ParentBusinessObject.CurrentRow(ParentRelationship.ParentPrimaryKeyField(i))
                 Next
@@ -377,8 +360,15 @@ Namespace Business
             End Using
         End Function
 
-        Private Function NonKeyFields() As List(Of String)
-            Return AllFieldsList.FindAll(Function(f) Array.IndexOf(PrimaryKeyFields, f) < 0)
+        ''' <summary>
+        ''' Adds the row's fields but its key as parameters named after them, and returns their names.
+        ''' </summary>
+        Private Function AddFieldParameters(ByVal cmd As SqlCommand, ByVal row As DataRow) As List(Of String)
+            Dim ret As List(Of String) = AllFieldsList.FindAll(Function(f) Array.IndexOf(PrimaryKeyFields, f) < 0)
+            For Each field As String In ret
+                AddParameter(cmd, "@" & field, field, row(field))
+            Next
+            Return ret
         End Function
 
         Private Sub AddParameter(ByVal cmd As SqlCommand, ByVal name As String, ByVal field As String, ByVal value As Object)
@@ -387,10 +377,7 @@ Namespace Business
 
         Private Function InsertCommand(ByVal row As DataRow) As SqlCommand
             Dim ret As New SqlCommand
-            Dim fields As List(Of String) = NonKeyFields()
-            For Each field As String In fields
-                AddParameter(ret, "@" & field, field, row(field))
-            Next
+            Dim fields As List(Of String) = AddFieldParameters(ret, row)
             ret.CommandText = String.Format("INSERT INTO [{0}] ({1}) VALUES ({2}); SELECT SCOPE_IDENTITY()", TableName,
                 String.Join(", ", fields.ConvertAll(Function(f) "[" & f & "]")), String.Join(", ", fields.ConvertAll(Function(f) "@" & f)))
             Return ret
@@ -398,10 +385,7 @@ Namespace Business
 
         Private Function UpdateCommand(ByVal row As DataRow) As SqlCommand
             Dim ret As SqlCommand = KeyCommand(row)
-            Dim fields As List(Of String) = NonKeyFields()
-            For Each field As String In fields
-                AddParameter(ret, "@" & field, field, row(field))
-            Next
+            Dim fields As List(Of String) = AddFieldParameters(ret, row)
             ret.CommandText = String.Format("UPDATE [{0}] SET {1} WHERE {2}", TableName, String.Join(", ", fields.ConvertAll(Function(f) "[" & f & "] = @" & f)), ret.CommandText)
             Return ret
         End Function

@@ -28,16 +28,12 @@ Namespace UI.Windows.Forms
         End Property
 
         Public Sub Add()
-            For Each bo As BusinessLayer In BusinessObjects.FindAll(Function(b) b.IncludeInFormAdd)
-                bo.Add()
-            Next
+            BusinessObjects.FindAll(Function(b) b.IncludeInFormAdd).ForEach(Sub(bo) bo.Add())
             If FocusControlOnAdd IsNot Nothing Then FocusControlOnAdd.Focus()
         End Sub
 
         Public Sub Edit()
-            For Each bo As BusinessLayer In BusinessObjects.FindAll(Function(b) b.IncludeInFormEdit)
-                bo.Edit()
-            Next
+            BusinessObjects.FindAll(Function(b) b.IncludeInFormEdit).ForEach(Sub(bo) bo.Edit())
             If FocusControlOnEdit IsNot Nothing Then FocusControlOnEdit.Focus()
         End Sub
 
@@ -55,21 +51,15 @@ Namespace UI.Windows.Forms
         End Function
 
         Public Sub Undo()
-            For Each bo As BusinessLayer In BusinessObjects.FindAll(Function(b) b.IncludeInFormUndo)
-                bo.Undo()
-            Next
+            BusinessObjects.FindAll(Function(b) b.IncludeInFormUndo).ForEach(Sub(bo) bo.Undo())
         End Sub
 
         Public Sub Delete()
-            For Each bo As BusinessLayer In BusinessObjects.FindAll(Function(b) b.IncludeInFormDelete)
-                bo.DeleteCurrentRow()
-            Next
+            BusinessObjects.FindAll(Function(b) b.IncludeInFormDelete).ForEach(Sub(bo) bo.DeleteCurrentRow())
         End Sub
 
         Public Sub Navigate(ByVal move As Action(Of BusinessLayer))
-            For Each bo As BusinessLayer In BusinessObjects.FindAll(Function(b) b.IncludeInFormNavigate)
-                move(bo)
-            Next
+            BusinessObjects.FindAll(Function(b) b.IncludeInFormNavigate).ForEach(move)
         End Sub
 
     End Class
