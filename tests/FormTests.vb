@@ -120,6 +120,10 @@ Public Class FormTests
         Dim orders As New OrdersBO()
         orders.FillByParentPrimaryKey(1)
         Assert.Equal(0, orders.Count)
+        Click(form, "Delete")
+        Click(form, "Delete")
+        Assert.Equal("||", Shown(form))
+        Assert.Equal("||", Shown(OpenForm1()))
     End Sub
 
 End Class

@@ -9,8 +9,9 @@ Public Class Form1
   End Sub
 
   Private Sub CustomersBO1_Navigated(ByVal e As MicroFour.StrataFrame.Business.NavigatedEventArgs) Handles CustomersBO1.Navigated
-    ' Each move to another customer reloads the orders for that customer's primary key.
-    OrdersBO1.FillByParentPrimaryKey(CustomersBO1.cust_pk)
+    ' Each move to another customer reloads the orders for that customer's primary key; with no
+    ' customer left there is no key to read.
+    If CustomersBO1.Count > 0 Then OrdersBO1.FillByParentPrimaryKey(CustomersBO1.cust_pk)
   End Sub
 
 End Class
