@@ -876,8 +876,8 @@ Partial Public Class CustomersBO
     ''' <remarks></remarks>
     Private Sub AddHandlers()
         ' Wires the base class events to the methods in the region below, once per instance.
-        AddHandler CheckRulesOnCurrentRow, AddressOf BusinessObject1_CheckRulesOnCurrentRow
-        AddHandler SetDefaultValues, AddressOf BusinessObject1_SetDefaultValues
+        AddHandler CheckRulesOnCurrentRow, AddressOf CustomersBO_CheckRulesOnCurrentRow
+        AddHandler SetDefaultValues, AddressOf CustomersBO_SetDefaultValues
     End Sub
 
     ''' <summary>
@@ -899,11 +899,11 @@ Partial Public Class CustomersBO
 
     End Sub
 
-#Region "BusinessObject1 Business Rules"
-    Private Sub BusinessObject1_CheckRulesOnCurrentRow(ByVal e As MicroFour.StrataFrame.Business.CheckRulesEventArgs)
+#Region "CustomersBO Business Rules"
+    Private Sub CustomersBO_CheckRulesOnCurrentRow(ByVal e As MicroFour.StrataFrame.Business.CheckRulesEventArgs)
 
     End Sub
-    Private Sub BusinessObject1_SetDefaultValues()
+    Private Sub CustomersBO_SetDefaultValues()
 
     End Sub
 #End Region

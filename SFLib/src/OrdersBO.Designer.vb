@@ -24,19 +24,19 @@ Partial  Public Class OrdersBO
     
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub InitializeComponent()
-        Dim parentOrder As New MicroFour.StrataFrame.Business.BusinessParentRelationship()
+        Dim customerRelationship As New MicroFour.StrataFrame.Business.BusinessParentRelationship()
         
         '
-        'parentOrder
+        'customerRelationship
         '
         
         'Customer Field
-		parentOrder.ForeignKeyField = New String() {"or_cust_pk"}
+		customerRelationship.ForeignKeyField = New String() {"or_cust_pk"}
 
-		parentOrder.ParentBusinessObjectType = "SFLib.CustomersBO"
-		parentOrder.ParentPrimaryKeyField = New String() {"cust_pk"}
+		customerRelationship.ParentBusinessObjectType = "SFLib.CustomersBO"
+		customerRelationship.ParentPrimaryKeyField = New String() {"cust_pk"}
 		
-		Me.ParentRelationship = parentOrder
+		Me.ParentRelationship = customerRelationship
 		
 
     End Sub
