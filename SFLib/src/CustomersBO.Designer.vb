@@ -101,14 +101,14 @@ Partial Public Class CustomersBO
 
 #Region "AddBrokenRule Overrides"
     Protected Overloads Sub AddBrokenRule(ByVal Field As CustomersBOFieldNames, ByVal ErrorMessage As String)
-        MyBase.AddBrokenRule(CType(Field, [Enum]), ErrorMessage)
+        MyBase.AddBrokenRule(Field, ErrorMessage)
     End Sub
     Protected Overloads Sub AddBrokenRule(ByVal FieldName As String, ByVal ErrorMessage As String)
         MyBase.AddBrokenRule(FieldName, ErrorMessage)
     End Sub
 
     Protected Overloads Sub AddBrokenRuleByKey(ByVal Field As CustomersBOFieldNames, ByVal ErrorMessageKey As String)
-        MyBase.AddBrokenRuleByKey(CType(Field, [Enum]), ErrorMessageKey)
+        MyBase.AddBrokenRuleByKey(Field, ErrorMessageKey)
     End Sub
     Protected Overloads Sub AddBrokenRuleByKey(ByVal FieldName As String, ByVal ErrorMessageKey As String)
         MyBase.AddBrokenRuleByKey(FieldName, ErrorMessageKey)
